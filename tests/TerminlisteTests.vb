@@ -33,7 +33,7 @@ Public Class TerminlisteTests
         For Each Tabelle In {"Termine", "Kontakte", "Termine_Kontakte", "Pferde", "Termine_Pferde"}
             SQL.Add("DROP TABLE IF EXISTS " & Tabelle)
         Next
-        SQL.AddRange(File.ReadAllText("Termine.sql").Split({";"c}, StringSplitOptions.RemoveEmptyEntries).Where(Function(s) s.Trim <> ""))
+        SQL.AddRange(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Termine.sql")).Split({";"c}, StringSplitOptions.RemoveEmptyEntries).Where(Function(s) s.Trim <> ""))
         SQL.Add("INSERT INTO Kontakte VALUES (1, 'Anna', 'Huber'), (2, 'Bernd', 'Maier')")
         SQL.Add("INSERT INTO Termine_Kontakte VALUES (1, 2), (1, 1)")
         SQL.Add("INSERT INTO Pferde VALUES (1, 'Blitz')")
@@ -63,8 +63,11 @@ Public Class TerminlisteTests
         conn.Close()
     End Sub
 
+    ' The view reloads the settings when it saves the range kind, and the database settings go back
+    ' to the defaults then: SQLite, Termine.db in the current folder.
     Private Shared Sub SQLiteDatenbank(Optional ByVal weitere As Integer = 0)
-        Datenbank("SQLite", "Data Source=" & Path.Combine(Path.GetTempPath(), "Terminliste_Test.db"), weitere)
+        Environment.CurrentDirectory = Path.GetTempPath()
+        Datenbank("SQLite", "Data Source=Termine.db", weitere)
     End Sub
 
     ' The plug-in as the host loads and shows it.
@@ -225,17 +228,32 @@ Public Class TerminlisteTests
         Assert.Equal(Betreffe(View), Zeilen)
         Assert.Equal(63, Zeilen.Length)
         Assert.Contains("Termin 1" & vbLf & "      Anna Huber, Bernd Maier" & vbLf & "      Blitz", Text)
+        ' The print button prints on the printer that the dialog confirms (the test's timer says OK).
+        Dim Vorschau_gedruckt As Boolean = True
+        AddHandler Dokument.EndPrint, Sub(s, e) Vorschau_gedruckt = Dokument.PrintController.IsPreview
+        Dim Uhr As New Timer With {.Interval = 500}
+        AddHandler Uhr.Tick, Sub()
+                                 For Each Dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToArray()
+                                     Dialog.DialogResult = DialogResult.OK
+                                 Next
+                             End Sub
+        Uhr.Start()
+        Vorschau.ToolStripButton_Drucken.PerformClick()
+        Uhr.Stop()
+        Assert.False(Vorschau_gedruckt)
     End Sub
 
     <Fact>
     Public Sub MySQL_Liste_vom_MariaDB_Server()
-        Datenbank("MySQL", "Server=127.0.0.1;Database=terminliste;Uid=terminliste;Pwd=terminliste;SslMode=None")
+        SQLiteDatenbank()
+        Dim View = Ansicht()
+        ' One appointment more than in SQLite: Termin 8.
+        Datenbank("MySQL", "Server=127.0.0.1;Database=terminliste;Uid=terminliste;Pwd=terminliste;SslMode=None", 1)
         Try
-            Dim View = Ansicht()
-            Assert.Equal({"Termin 1", "Termin 7", "Termin 2"}, Liste(View, New Date(2026, 3, 10), New Date(2026, 3, 12), 2))
+            Assert.Equal({"Termin 1", "Termin 7", "Termin 8", "Termin 2"}, Liste(View, New Date(2026, 3, 10), New Date(2026, 3, 12), 2))
             Assert.Equal("Termin 1" & vbNewLine & "Anna Huber, Bernd Maier" & vbNewLine & "Blitz", View.DataGridView_Reitstunde.Rows(0).Cells(3).Value)
         Finally
-            Plugin_Terminliste.My.Settings("Datenbanktyp") = "SQLite"
+            Plugin_Terminliste.My.Settings.Reload()
         End Try
     End Sub
 End Class
