@@ -28,6 +28,10 @@ Public Class ReportDocument
 
     Protected Overrides Sub OnPrintPage(ByVal e As PrintPageEventArgs)
         MyBase.OnPrintPage(e)
+        ' Mono's printer graphics on Unix take a display unit (1/100 inch) for a point (1/72 inch).
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not PrintController.IsPreview Then
+            e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        End If
         Dim Rest As RectangleF = e.MarginBounds
         Dim Abstand As Single = 10
         If PageHeader IsNot Nothing Then
@@ -76,11 +80,13 @@ Public Class SectionText
     Friend Function Print(ByVal g As Graphics, ByVal bounds As RectangleF, ByVal vonVorn As Boolean) As Boolean
         If vonVorn Then NaechsteZeile = 0
         Dim Liste() As String = Zeilen()
+        ' Without NoClip, Mono's printer graphics (whose clip is empty) drop text laid out in a rectangle.
+        Dim Format As New StringFormat(StringFormatFlags.NoClip)
         Dim y As Single = bounds.Top
         Do While NaechsteZeile < Liste.Length
             Dim Hoehe As Single = g.MeasureString(Liste(NaechsteZeile) & " ", Font, CInt(bounds.Width)).Height
             If y + Hoehe > bounds.Bottom + 0.5 AndAlso y > bounds.Top Then Return True
-            g.DrawString(Liste(NaechsteZeile), Font, Brushes.Black, New RectangleF(bounds.Left, y, bounds.Width, Hoehe))
+            g.DrawString(Liste(NaechsteZeile), Font, Brushes.Black, New RectangleF(bounds.Left, y, bounds.Width, Hoehe), Format)
             y += Hoehe
             NaechsteZeile += 1
         Loop
