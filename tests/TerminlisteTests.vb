@@ -96,6 +96,19 @@ Public Class TerminlisteTests
         Assert.Equal(Bis, View.DateTimePicker_Bis.Value.Date)
     End Sub
 
+    ' Runs Aktion while a timer hands each modal window that is open to Antwort, which closes it.
+    Private Shared Sub MitDialog(ByVal Aktion As Action, ByVal Antwort As Action(Of Form))
+        Dim Uhr As New Timer With {.Interval = 200}
+        AddHandler Uhr.Tick, Sub()
+                                 For Each Dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToArray()
+                                     Antwort(Dialog)
+                                 Next
+                             End Sub
+        Uhr.Start()
+        Aktion()
+        Uhr.Stop()
+    End Sub
+
     <Fact>
     Public Sub J1_Host_findet_Plugin_und_zeigt_seine_Ansicht()
         SQLiteDatenbank()
@@ -194,17 +207,13 @@ Public Class TerminlisteTests
         SQLiteDatenbank()
         Dim View = Ansicht()
         Assert.Equal({"Termin 1", "Termin 7", "Termin 2", "Termin 3"}, Liste(View, New Date(2026, 3, 10), New Date(2026, 3, 13), 2))
-        ' The message box is closed by a timer while it is shown.
         Dim Hinweis As String = Nothing
-        Dim Uhr As New Timer With {.Interval = 200}
-        AddHandler Uhr.Tick, Sub()
-                                 For Each Fenster As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                     If Fenster.Text = "Hinweis" Then Hinweis = Fenster.Text : Fenster.Close()
-                                 Next
-                             End Sub
-        Uhr.Start()
-        Assert.Equal({"Termin 1", "Termin 7", "Termin 2", "Termin 3"}, Liste(View, New Date(2026, 3, 11), New Date(2026, 3, 10), 2))
-        Uhr.Stop()
+        Dim Zeilen As String() = Nothing
+        MitDialog(Sub() Zeilen = Liste(View, New Date(2026, 3, 11), New Date(2026, 3, 10), 2), Sub(Dialog)
+                                                                                                  Hinweis = Dialog.Text
+                                                                                                  Dialog.Close()
+                                                                                              End Sub)
+        Assert.Equal({"Termin 1", "Termin 7", "Termin 2", "Termin 3"}, Zeilen)
         Assert.Equal("Hinweis", Hinweis)
     End Sub
 
@@ -231,15 +240,7 @@ Public Class TerminlisteTests
         ' The print button prints on the printer that the dialog confirms (the test's timer says OK).
         Dim Vorschau_gedruckt As Boolean = True
         AddHandler Dokument.EndPrint, Sub(s, e) Vorschau_gedruckt = Dokument.PrintController.IsPreview
-        Dim Uhr As New Timer With {.Interval = 500}
-        AddHandler Uhr.Tick, Sub()
-                                 For Each Dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToArray()
-                                     Dialog.DialogResult = DialogResult.OK
-                                 Next
-                             End Sub
-        Uhr.Start()
-        Vorschau.ToolStripButton_Drucken.PerformClick()
-        Uhr.Stop()
+        MitDialog(Sub() Vorschau.ToolStripButton_Drucken.PerformClick(), Sub(Dialog) Dialog.DialogResult = DialogResult.OK)
         Assert.False(Vorschau_gedruckt)
     End Sub
 
