@@ -418,8 +418,8 @@ Public Class Agenda
                 Dim CurrentDateTime As Date = Date.Today
                 Dim iToDay As Integer = CurrentDateTime.Day
 
-                Dim iheute As Date = CurrentDateTime.AddMonths(1)
-                Dim StartDate As Date = iheute.AddDays(-1 * iToDay)
+                Dim iheute As Date = CurrentDateTime.AddDays(1 - iToDay).AddMonths(1)
+                Dim StartDate As Date = iheute.AddDays(-1)
 
                 ' AddDays(1 - Day) gives the first of the current month.
                 Dim StartDatetemp As Date = CurrentDateTime.AddDays(-1 * iToDay + 1)
