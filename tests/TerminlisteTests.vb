@@ -110,7 +110,7 @@ Public Class TerminlisteTests
     End Sub
 
     <Fact>
-    Public Sub J1_Host_findet_Plugin_und_zeigt_seine_Ansicht()
+    Public Sub Host_findet_Plugin_und_zeigt_seine_Ansicht()
         SQLiteDatenbank()
         Dim Plugin = PluginHost.PluginHost.LadePlugin(GetType(Agenda).Assembly.Location)
         Assert.Equal("Terminliste 1.0.3", Plugin.GetTitle())
@@ -127,7 +127,7 @@ Public Class TerminlisteTests
     End Sub
 
     <Fact>
-    Public Sub J2_Liste_zeigt_offene_Termine_der_Terminart_im_Bereich_in_Zeitfolge()
+    Public Sub Liste_zeigt_offene_Termine_der_Terminart_im_Bereich_in_Zeitfolge()
         SQLiteDatenbank()
         Dim View = Ansicht()
         Assert.Equal({"Termin 1", "Termin 7", "Termin 2"}, Liste(View, New Date(2026, 3, 10), New Date(2026, 3, 12), 2))
@@ -140,7 +140,7 @@ Public Class TerminlisteTests
     End Sub
 
     <Fact>
-    Public Sub J3_Terminart_waehlen_laedt_die_Liste_neu()
+    Public Sub Terminart_waehlen_laedt_die_Liste_neu()
         SQLiteDatenbank()
         Dim View = Ansicht()
         Liste(View, New Date(2026, 3, 10), New Date(2026, 3, 12), 2)
@@ -149,7 +149,7 @@ Public Class TerminlisteTests
     End Sub
 
     <Fact>
-    Public Sub J4_Kurzwahl_setzt_Bereich_ab_heute_und_bleibt_gespeichert()
+    Public Sub Kurzwahl_setzt_Bereich_ab_heute_und_bleibt_gespeichert()
         SQLiteDatenbank()
         Dim View = Ansicht()
         Dim Heute As Date = Date.Today
@@ -167,7 +167,7 @@ Public Class TerminlisteTests
     End Sub
 
     <Fact>
-    Public Sub J5_Bereich_vor_und_zurueck_um_Tag_Woche_Monat_Jahr()
+    Public Sub Bereich_vor_und_zurueck_um_Tag_Woche_Monat_Jahr()
         SQLiteDatenbank()
         Dim View = Ansicht()
         View.ComboBox_Kurzwahl.SelectedIndex = 0
@@ -203,7 +203,7 @@ Public Class TerminlisteTests
     End Sub
 
     <Fact>
-    Public Sub J6_Aktualisieren_nimmt_gewaehlte_Daten_und_weist_Ende_vor_Anfang_ab()
+    Public Sub Aktualisieren_nimmt_gewaehlte_Daten_und_weist_Ende_vor_Anfang_ab()
         SQLiteDatenbank()
         Dim View = Ansicht()
         Assert.Equal({"Termin 1", "Termin 7", "Termin 2", "Termin 3"}, Liste(View, New Date(2026, 3, 10), New Date(2026, 3, 13), 2))
@@ -218,7 +218,7 @@ Public Class TerminlisteTests
     End Sub
 
     <Fact>
-    Public Sub J7_Ansicht_Drucken_zeigt_die_Liste_auf_mehreren_Seiten()
+    Public Sub Ansicht_Drucken_zeigt_die_Liste_auf_mehreren_Seiten()
         SQLiteDatenbank(60)
         Dim View = Ansicht()
         Liste(View, New Date(2026, 3, 10), New Date(2026, 3, 12), 2)
