@@ -491,15 +491,15 @@ Public Class Agenda
         Vorschau.PrintDialog_Vorschau.Document = Me.ReportDocument_Terminliste
         Vorschau.PrintPreviewControl_Vorschau.Document = Me.ReportDocument_Terminliste
         ' The preview window is shown non-modally, so every click opens another window.
-        Dim test1234 As New Form
-        test1234.Controls.Add(Vorschau)
+        Dim Vorschaufenster As New Form
+        Vorschaufenster.Controls.Add(Vorschau)
         Vorschau.Dock = DockStyle.Fill
-        test1234.Width = 600
-        test1234.Height = 450
-        test1234.WindowState = FormWindowState.Maximized
-        test1234.Text = "Terminliste"
-        test1234.Show()
-        test1234.BringToFront()
+        Vorschaufenster.Width = 600
+        Vorschaufenster.Height = 450
+        Vorschaufenster.WindowState = FormWindowState.Maximized
+        Vorschaufenster.Text = "Terminliste"
+        Vorschaufenster.Show()
+        Vorschaufenster.BringToFront()
     End Sub
 
     Public Function SetEndDatum(ByVal edate As Date) As Date Implements IPlugin.SetEndDatum
