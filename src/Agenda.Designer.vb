@@ -49,7 +49,7 @@ Partial Class Agenda
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.ComboBox1 = New System.Windows.Forms.ComboBox()
+        Me.ComboBox_Terminart = New System.Windows.Forms.ComboBox()
         Me.ComboBox_Kurzwahl = New System.Windows.Forms.ComboBox()
         Me.Button_vor = New System.Windows.Forms.Button()
         Me.Button_zurück = New System.Windows.Forms.Button()
@@ -291,7 +291,7 @@ Partial Class Agenda
         'Panel1
         '
         Me.Panel1.Controls.Add(Me.Label2)
-        Me.Panel1.Controls.Add(Me.ComboBox1)
+        Me.Panel1.Controls.Add(Me.ComboBox_Terminart)
         Me.Panel1.Controls.Add(Me.ComboBox_Kurzwahl)
         Me.Panel1.Controls.Add(Me.Button_vor)
         Me.Panel1.Controls.Add(Me.Button_zurück)
@@ -316,14 +316,14 @@ Partial Class Agenda
         Me.Label2.TabIndex = 77
         Me.Label2.Text = "Terminart"
         '
-        'ComboBox1
+        'ComboBox_Terminart
         '
-        Me.ComboBox1.FormattingEnabled = True
-        Me.ComboBox1.Items.AddRange(New Object() {"Schmied", "Impfungen"})
-        Me.ComboBox1.Location = New System.Drawing.Point(649, 9)
-        Me.ComboBox1.Name = "ComboBox1"
-        Me.ComboBox1.Size = New System.Drawing.Size(121, 21)
-        Me.ComboBox1.TabIndex = 76
+        Me.ComboBox_Terminart.FormattingEnabled = True
+        Me.ComboBox_Terminart.Items.AddRange(New Object() {"Schmied", "Impfungen"})
+        Me.ComboBox_Terminart.Location = New System.Drawing.Point(649, 9)
+        Me.ComboBox_Terminart.Name = "ComboBox_Terminart"
+        Me.ComboBox_Terminart.Size = New System.Drawing.Size(121, 21)
+        Me.ComboBox_Terminart.TabIndex = 76
         '
         'ComboBox_Kurzwahl
         '
@@ -419,6 +419,6 @@ Partial Class Agenda
     Friend WithEvents Button_zurück As System.Windows.Forms.Button
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox_Terminart As System.Windows.Forms.ComboBox
 
 End Class

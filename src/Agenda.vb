@@ -71,7 +71,7 @@ Public Class Agenda
         ' three bound rows.
         BindCombo_Terminart()
 
-        ComboBox1.SelectedIndex = My.Settings.Terminart
+        ComboBox_Terminart.SelectedIndex = My.Settings.Terminart
 
         ComboBox_Kurzwahl.SelectedIndex = My.Settings.Datumsbereich_Berittliste
 
@@ -111,7 +111,7 @@ Public Class Agenda
         DB_CONTAINER_TABLE.Rows.Add(2, "Schmiedtermin")
         DB_CONTAINER_TABLE.Rows.Add(3, "Wurmkur")
 
-        With ComboBox1
+        With ComboBox_Terminart
             .DataSource = DB_CONTAINER.Tables("Bind")
             .DisplayMember = "Terminart"
             .ValueMember = "Index"
@@ -187,7 +187,7 @@ Public Class Agenda
             cmd.Parameters.AddWithValue("@Bis", CStr(GetTimestamp(DateTimePicker_Bis.Text.ToString + " 23:59:59")))
             ' SelectedValue is the "Index" column ("1" to "3") bound in BindCombo_Terminart, not
             ' the display name. The Terminart column is compared against that number.
-            cmd.Parameters.AddWithValue("@Terminart", ComboBox1.SelectedValue.ToString)
+            cmd.Parameters.AddWithValue("@Terminart", ComboBox_Terminart.SelectedValue.ToString)
             reader = cmd.ExecuteReader
             Dim hasrows As Boolean
             hasrows = reader.HasRows
@@ -449,7 +449,7 @@ Public Class Agenda
         End Select
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
+    Private Sub ComboBox_Terminart_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_Terminart.SelectedIndexChanged
         Call LadeReitstundenliste()
     End Sub
 
@@ -484,7 +484,7 @@ Public Class Agenda
         Me.ReportDocument_Terminliste.ReportMaker = DruckenReportMaker
         DruckenReportMaker.Anfang = Me.DateTimePicker_Von.Text
         DruckenReportMaker.Ende = Me.DateTimePicker_Bis.Text
-        DruckenReportMaker.Terminart = Me.ComboBox1.SelectedValue.ToString
+        DruckenReportMaker.Terminart = Me.ComboBox_Terminart.SelectedValue.ToString
 
 
         Dim Vorschau As New Drucken_Vorschau

@@ -80,7 +80,7 @@ Public Class TerminlisteTests
 
     ' Shows the list of the range and Terminart (1 to 3) through the refresh button.
     Private Shared Function Liste(ByVal View As Agenda, ByVal Von As Date, ByVal Bis As Date, ByVal Terminart As Integer) As String()
-        View.ComboBox1.SelectedValue = CStr(Terminart)
+        View.ComboBox_Terminart.SelectedValue = CStr(Terminart)
         View.DateTimePicker_Von.Value = Von
         View.DateTimePicker_Bis.Value = Bis
         View.Button_Bestand_Akuallisieren.PerformClick()
@@ -144,7 +144,7 @@ Public Class TerminlisteTests
         SQLiteDatenbank()
         Dim View = Ansicht()
         Liste(View, New Date(2026, 3, 10), New Date(2026, 3, 12), 2)
-        View.ComboBox1.SelectedIndex = 0
+        View.ComboBox_Terminart.SelectedIndex = 0
         Assert.Equal({"Termin 6"}, Betreffe(View))
     End Sub
 
