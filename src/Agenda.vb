@@ -165,8 +165,6 @@ Public Class Agenda
         End With
 
         Dim j As Integer
-        Dim aktuellesDatum_Temp As Date
-        Dim aktuellesDatum As Date
         j = 0
         Dim x As New TerminInfo
         Dim Pferde, Kontakte As String
@@ -212,7 +210,6 @@ Public Class Agenda
                             DataGridView_Reitstunde.Rows(j).DefaultCellStyle.BackColor = Color.FromArgb(255, 255, 255)
                         End If
                         j = j + 1
-                        aktuellesDatum_Temp = aktuellesDatum
                     Loop
                 End If
                 reader.Close()
@@ -256,8 +253,6 @@ Public Class Agenda
                 Dim currentDate As Date = DateTimePicker_Von.Value
                 Dim iDow As Integer = currentDate.DayOfWeek
                 Dim currentDoWSIndex = Wochentagindex(iDow)
-                Dim iMonth As Integer = currentDate.Month
-                Dim iDay As Integer = currentDate.Day
 
 
                 ' Von is moved back Wochentagindex(iDow) - 1 days to the week start. The end is
@@ -277,9 +272,6 @@ Public Class Agenda
                 LadeReitstundenliste()
             Case 2
                 Dim CurrentDateTime As Date = DateTimePicker_Von.Value
-                Dim iDow As Integer = CurrentDateTime.DayOfWeek
-                Dim currentDoWSIndex = Wochentagindex(iDow)
-                Dim iMonth As Integer = CurrentDateTime.Month
                 Dim iDay As Integer = CurrentDateTime.Day
 
                 ' AddDays(1 - Day) gives the first of the month, e.g. day 17 goes back 16 days.
@@ -297,12 +289,9 @@ Public Class Agenda
 
                 LadeReitstundenliste()
             Case 3
-                Dim CurrentDateTime As DateTime = DateTimePicker_Von.Value
-                Dim iToDay As Integer = DateTimePicker_Von.Value.Day
                 Dim iDayOfYear As Integer = DateTimePicker_Von.Value.DayOfYear
 
 
-                Dim Calenderweek As Date = DateTimePicker_Von.Value.AddDays(-1 * iToDay + 1)
                 ' AddDays(1 - DayOfYear) gives the first of January, e.g. DayOfYear 45 goes back
                 ' 44 days.
                 Dim YearStartDate As Date = DateTimePicker_Von.Value.AddDays(-1 * iDayOfYear + 1)
@@ -331,8 +320,6 @@ Public Class Agenda
                 Dim currentDate As Date = DateTimePicker_Von.Value
                 Dim iDow As Integer = currentDate.DayOfWeek
                 Dim currentDoWSIndex = Wochentagindex(iDow)
-                Dim iMonth As Integer = currentDate.Month
-                Dim iDay As Integer = currentDate.Day
 
                 Dim NewWeekStartDatetemp02 As Date = currentDate.AddDays(1 - currentDoWSIndex) ' set the curentDate and DoW as that, when the Montd is selected you will get the Beginn of the week through pPerty Montag
 
@@ -348,9 +335,6 @@ Public Class Agenda
                 LadeReitstundenliste()
             Case 2
                 Dim CurrentDateTime As Date = DateTimePicker_Von.Value
-                Dim iDow As Integer = CurrentDateTime.DayOfWeek
-                Dim currentDoWSIndex = Wochentagindex(iDow)
-                Dim iMonth As Integer = CurrentDateTime.Month
                 Dim iDay As Integer = CurrentDateTime.Day
 
                 Dim iheute As Date = CurrentDateTime.AddDays(1 - iDay)
@@ -365,12 +349,9 @@ Public Class Agenda
 
                 LadeReitstundenliste()
             Case 3
-                Dim CurrentDateTime As DateTime = DateTimePicker_Von.Value
-                Dim iToDay As Integer = DateTimePicker_Von.Value.Day
                 Dim iDayOfYear As Integer = DateTimePicker_Von.Value.DayOfYear
 
 
-                Dim Calenderweek As Date = DateTimePicker_Von.Value.AddDays(-1 * iToDay + 1)
                 Dim YearStartDate As Date = DateTimePicker_Von.Value.AddDays(-1 * iDayOfYear + 1)
 
                 Dim StartDate As Date = YearStartDate.AddYears(1)
@@ -384,7 +365,6 @@ Public Class Agenda
     End Sub
 
     Private Sub ComboBox_Kurzwahl_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_Kurzwahl.SelectedIndexChanged
-        Dim mySelected As Integer = ComboBox_Kurzwahl.SelectedIndex
 
         ' The chosen range kind is saved here so that main_Load restores it on the next start.
         My.Settings.Datumsbereich_Berittliste = ComboBox_Kurzwahl.SelectedIndex
@@ -407,9 +387,6 @@ Public Class Agenda
 
                 Dim NewWeekEndDate As Date = NewWeekStartDatetemp02.AddDays(6)
 
-                Dim UnixMontag As Date = NewWeekStartDatetemp02
-                Dim UnixSonntag As Date = NewWeekEndDate
-
                 DateTimePicker_Von.Value = NewWeekStartDatetemp02
                 DateTimePicker_Bis.Value = NewWeekEndDate
 
@@ -429,12 +406,9 @@ Public Class Agenda
 
                 LadeReitstundenliste()
             Case 3
-                Dim CurrentDateTime As DateTime = Date.Today
-                Dim iToDay As Integer = Date.Today.Day
                 Dim iDayOfYear As Integer = Date.Today.DayOfYear
 
 
-                Dim Calenderweek As Date = Date.Today.AddDays(-1 * iToDay + 1)
                 ' Year start as in the stepping handlers. The end is the day before the next first
                 ' of January.
                 Dim YearStartDate As Date = Date.Today.AddDays(-1 * iDayOfYear + 1)
