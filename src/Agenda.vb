@@ -257,17 +257,17 @@ Public Class Agenda
 
                 ' Von is moved back Wochentagindex(iDow) - 1 days to the week start. The end is
                 ' six days later, so a week spans seven dates inclusive.
-                Dim NewWeekStartDatetemp02 As Date = currentDate.AddDays(1 - currentDoWSIndex) ' set the curentDate and DoW as that, when the Montd is selected you will get the Beginn of the week through pPerty Montag
+                Dim WeekStartDate As Date = currentDate.AddDays(1 - currentDoWSIndex) ' set the curentDate and DoW as that, when the Montd is selected you will get the Beginn of the week through pPerty Montag
 
-                Dim NewWeekEndDate As Date = NewWeekStartDatetemp02.AddDays(6)
+                Dim WeekEndDate As Date = WeekStartDate.AddDays(6)
 
                 ' Both ends move by exactly seven days, so the week keeps its first weekday.
-                Dim NewWeekStartDate As Date = NewWeekStartDatetemp02.AddDays(-7)
+                Dim NewWeekStartDate As Date = WeekStartDate.AddDays(-7)
 
-                Dim NewWeekEndDatetemp02 As Date = NewWeekEndDate.AddDays(-7)
+                Dim NewWeekEndDate As Date = WeekEndDate.AddDays(-7)
 
                 DateTimePicker_Von.Value = NewWeekStartDate
-                DateTimePicker_Bis.Value = NewWeekEndDatetemp02
+                DateTimePicker_Bis.Value = NewWeekEndDate
 
                 LadeReitstundenliste()
             Case 2
@@ -277,15 +277,14 @@ Public Class Agenda
                 ' AddDays(1 - Day) gives the first of the month, e.g. day 17 goes back 16 days.
                 ' Computing the end as start plus one month minus one day keeps 28, 30 and 31 day
                 ' months right.
-                Dim iheute As Date = CurrentDateTime.AddDays(1 - iDay)
-                Dim StartDate As Date = iheute.AddMonths(-1)
+                Dim MonthStartDate As Date = CurrentDateTime.AddDays(1 - iDay)
+                Dim StartDate As Date = MonthStartDate.AddMonths(-1)
 
-                iheute = StartDate
-                Dim EndeDate As Date = iheute.AddMonths(1)
-                Dim EndeDate01 As Date = EndeDate.AddDays(-1)
+                Dim NextMonthStartDate As Date = StartDate.AddMonths(1)
+                Dim EndeDate As Date = NextMonthStartDate.AddDays(-1)
 
                 DateTimePicker_Von.Value = StartDate
-                DateTimePicker_Bis.Value = EndeDate01
+                DateTimePicker_Bis.Value = EndeDate
 
                 LadeReitstundenliste()
             Case 3
@@ -296,10 +295,10 @@ Public Class Agenda
                 ' 44 days.
                 Dim YearStartDate As Date = DateTimePicker_Von.Value.AddDays(-1 * iDayOfYear + 1)
 
-                ' StartDate minus one day is the last day of Von's year. Shifting both ends by one
-                ' year keeps a full calendar year.
-                Dim StartDate As Date = YearStartDate.AddYears(1)
-                Dim EndeDate As Date = StartDate.AddDays(-1)
+                ' NextYearStartDate minus one day is the last day of Von's year. Shifting both ends by
+                ' one year keeps a full calendar year.
+                Dim NextYearStartDate As Date = YearStartDate.AddYears(1)
+                Dim EndeDate As Date = NextYearStartDate.AddDays(-1)
 
                 DateTimePicker_Von.Value = YearStartDate.AddYears(-1)
                 DateTimePicker_Bis.Value = EndeDate.AddYears(-1)
@@ -321,31 +320,30 @@ Public Class Agenda
                 Dim iDow As Integer = currentDate.DayOfWeek
                 Dim currentDoWSIndex = Wochentagindex(iDow)
 
-                Dim NewWeekStartDatetemp02 As Date = currentDate.AddDays(1 - currentDoWSIndex) ' set the curentDate and DoW as that, when the Montd is selected you will get the Beginn of the week through pPerty Montag
+                Dim WeekStartDate As Date = currentDate.AddDays(1 - currentDoWSIndex) ' set the curentDate and DoW as that, when the Montd is selected you will get the Beginn of the week through pPerty Montag
 
-                Dim NewWeekEndDate As Date = NewWeekStartDatetemp02.AddDays(6)
+                Dim WeekEndDate As Date = WeekStartDate.AddDays(6)
 
-                Dim NewWeekStartDate As Date = NewWeekStartDatetemp02.AddDays(7)
+                Dim NewWeekStartDate As Date = WeekStartDate.AddDays(7)
 
-                Dim NewWeekEndDatetemp02 As Date = NewWeekEndDate.AddDays(7)
+                Dim NewWeekEndDate As Date = WeekEndDate.AddDays(7)
 
                 DateTimePicker_Von.Value = NewWeekStartDate
-                DateTimePicker_Bis.Value = NewWeekEndDatetemp02
+                DateTimePicker_Bis.Value = NewWeekEndDate
 
                 LadeReitstundenliste()
             Case 2
                 Dim CurrentDateTime As Date = DateTimePicker_Von.Value
                 Dim iDay As Integer = CurrentDateTime.Day
 
-                Dim iheute As Date = CurrentDateTime.AddDays(1 - iDay)
-                Dim StartDate As Date = iheute.AddMonths(1)
-                iheute = StartDate
+                Dim MonthStartDate As Date = CurrentDateTime.AddDays(1 - iDay)
+                Dim StartDate As Date = MonthStartDate.AddMonths(1)
 
-                Dim EndeDate As Date = iheute.AddMonths(1)
-                Dim EndeDate01 As Date = EndeDate.AddDays(-1)
+                Dim NextMonthStartDate As Date = StartDate.AddMonths(1)
+                Dim EndeDate As Date = NextMonthStartDate.AddDays(-1)
 
                 DateTimePicker_Von.Value = StartDate
-                DateTimePicker_Bis.Value = EndeDate01
+                DateTimePicker_Bis.Value = EndeDate
 
                 LadeReitstundenliste()
             Case 3
@@ -354,8 +352,8 @@ Public Class Agenda
 
                 Dim YearStartDate As Date = DateTimePicker_Von.Value.AddDays(-1 * iDayOfYear + 1)
 
-                Dim StartDate As Date = YearStartDate.AddYears(1)
-                Dim EndeDate As Date = StartDate.AddDays(-1)
+                Dim NextYearStartDate As Date = YearStartDate.AddYears(1)
+                Dim EndeDate As Date = NextYearStartDate.AddDays(-1)
 
                 DateTimePicker_Von.Value = YearStartDate.AddYears(1)
                 DateTimePicker_Bis.Value = EndeDate.AddYears(1)
@@ -383,26 +381,26 @@ Public Class Agenda
                 Dim iDow As Integer = currentDate.DayOfWeek
                 Dim currentDoWSIndex = Wochentagindex(iDow)
 
-                Dim NewWeekStartDatetemp02 As Date = currentDate.AddDays(1 - currentDoWSIndex) ' set the curentDate and DoW as that, when the Montd is selected you will get the Beginn of the week through pPerty Montag
+                Dim WeekStartDate As Date = currentDate.AddDays(1 - currentDoWSIndex) ' set the curentDate and DoW as that, when the Montd is selected you will get the Beginn of the week through pPerty Montag
 
-                Dim NewWeekEndDate As Date = NewWeekStartDatetemp02.AddDays(6)
+                Dim WeekEndDate As Date = WeekStartDate.AddDays(6)
 
-                DateTimePicker_Von.Value = NewWeekStartDatetemp02
-                DateTimePicker_Bis.Value = NewWeekEndDate
+                DateTimePicker_Von.Value = WeekStartDate
+                DateTimePicker_Bis.Value = WeekEndDate
 
                 LadeReitstundenliste()
             Case 2
                 Dim CurrentDateTime As Date = Date.Today
                 Dim iToDay As Integer = CurrentDateTime.Day
 
-                Dim iheute As Date = CurrentDateTime.AddDays(1 - iToDay).AddMonths(1)
-                Dim StartDate As Date = iheute.AddDays(-1)
+                Dim NextMonthStartDate As Date = CurrentDateTime.AddDays(1 - iToDay).AddMonths(1)
+                Dim EndeDate As Date = NextMonthStartDate.AddDays(-1)
 
                 ' AddDays(1 - Day) gives the first of the current month.
-                Dim StartDatetemp As Date = CurrentDateTime.AddDays(-1 * iToDay + 1)
+                Dim StartDate As Date = CurrentDateTime.AddDays(-1 * iToDay + 1)
 
-                DateTimePicker_Von.Value = StartDatetemp
-                DateTimePicker_Bis.Value = StartDate
+                DateTimePicker_Von.Value = StartDate
+                DateTimePicker_Bis.Value = EndeDate
 
                 LadeReitstundenliste()
             Case 3
@@ -413,11 +411,10 @@ Public Class Agenda
                 ' of January.
                 Dim YearStartDate As Date = Date.Today.AddDays(-1 * iDayOfYear + 1)
 
-                Dim StartDate As Date = YearStartDate.AddYears(1)
-                Dim EndeDate As Date = StartDate
+                Dim NextYearStartDate As Date = YearStartDate.AddYears(1)
 
                 DateTimePicker_Von.Value = YearStartDate
-                DateTimePicker_Bis.Value = EndeDate.AddDays(-1)
+                DateTimePicker_Bis.Value = NextYearStartDate.AddDays(-1)
 
                 LadeReitstundenliste()
         End Select
