@@ -182,15 +182,13 @@ Public Class Agenda
             ' The end bound gets " 23:59:59" appended to the picker's date text, so appointments
             ' on the last day count up to its final second. Together with <= in the query, both
             ' ends of the range are inclusive.
-            cmd.Parameters.AddWithValue("@Bis", CStr(GetTimestamp(DateTimePicker_Bis.Text.ToString + " 23:59:59")))
+            cmd.Parameters.AddWithValue("@Bis", CStr(GetTimestamp(DateTimePicker_Bis.Text + " 23:59:59")))
             ' SelectedValue is the "Index" column ("1" to "3") bound in BindCombo_Terminart, not
             ' the display name. The Terminart column is compared against that number.
             cmd.Parameters.AddWithValue("@Terminart", ComboBox_Terminart.SelectedValue.ToString)
             reader = cmd.ExecuteReader
-            Dim hasrows As Boolean
-            hasrows = reader.HasRows
             With DataGridView_Reitstunde.Rows
-                If hasrows Then
+                If reader.HasRows Then
 
                     Do While reader.Read = True
                         ' Each row triggers two further lookups through TerminInfo, for contacts
