@@ -166,7 +166,7 @@ Public Class Agenda
 
         Dim j As Integer
         j = 0
-        Dim x As New TerminInfo
+        Dim Info As New TerminInfo
         Dim Pferde, Kontakte As String
 
         Try
@@ -194,8 +194,8 @@ Public Class Agenda
                         ' Each row triggers two further lookups through TerminInfo, for contacts
                         ' and for horses.
                         Dim TerminID As Integer = reader("ID_Termine")
-                        Kontakte = x.Termin_Auflistung_Kontakte_zu_einem_Termin(TerminID)
-                        Pferde = x.Termin_Auflistung_Pferde_zu_einem_Termin(TerminID)
+                        Kontakte = Info.Termin_Auflistung_Kontakte_zu_einem_Termin(TerminID)
+                        Pferde = Info.Termin_Auflistung_Pferde_zu_einem_Termin(TerminID)
                         ' The cell order must match the six columns named above. Subject, contacts
                         ' and horses share one cell on separate lines, and Status and Bemerkungen
                         ' get a single space.

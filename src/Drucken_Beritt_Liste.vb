@@ -16,7 +16,7 @@ Public Class Drucken_Beritt_Liste
     Public Sub MakeDocument(ByVal reportDocument As ReportDocument) Implements IReportMaker.MakeDocument
         Dim Schrift As New Font("Microsoft Sans Serif", 10)
         Dim Liste As New System.Text.StringBuilder
-        Dim x As New TerminInfo
+        Dim Info As New TerminInfo
         Dim DB As New DBinterface
         Dim conn As Object = DB.Connection_1
         Dim cmd As Object = DB.Command_1
@@ -32,8 +32,8 @@ Public Class Drucken_Beritt_Liste
             Do While reader.Read = True
                 Dim TerminID As Integer = reader("ID_Termine")
                 Liste.AppendLine(reader("Datum") & "   " & reader("Zeit") & " - " & reader("ZeitEnde") & "   " & reader("Betreff"))
-                Liste.AppendLine("      " & x.Termin_Auflistung_Kontakte_zu_einem_Termin(TerminID))
-                Liste.AppendLine("      " & x.Termin_Auflistung_Pferde_zu_einem_Termin(TerminID))
+                Liste.AppendLine("      " & Info.Termin_Auflistung_Kontakte_zu_einem_Termin(TerminID))
+                Liste.AppendLine("      " & Info.Termin_Auflistung_Pferde_zu_einem_Termin(TerminID))
                 Liste.AppendLine()
             Loop
             reader.Close()
