@@ -23,11 +23,11 @@ Public Class PluginHost
 
     ''' <summary>The window that shows the plug-in's view.</summary>
     Public Shared Function Fenster(ByVal Plugin As IPlugin) As Form
-        Dim Fenster1 As New Form With {.Text = Plugin.GetTitle(), .Width = 1000, .Height = 760}
+        Dim Hauptfenster As New Form With {.Text = Plugin.GetTitle(), .Width = 1000, .Height = 760}
         Dim View As Control = Plugin.GetView()
         View.Dock = DockStyle.Fill
-        Fenster1.Controls.Add(View)
-        Return Fenster1
+        Hauptfenster.Controls.Add(View)
+        Return Hauptfenster
     End Function
 
     <STAThread>
