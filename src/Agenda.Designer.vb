@@ -42,7 +42,7 @@ Partial Class Agenda
         Me.ToolStrip_Terminliste = New System.Windows.Forms.ToolStrip()
         Me.ToolStripButton_Drucken = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
-        Me.DataGridView_Reitstunde = New System.Windows.Forms.DataGridView()
+        Me.DataGridView_Terminliste = New System.Windows.Forms.DataGridView()
         Me.DateTimePicker_Von = New System.Windows.Forms.DateTimePicker()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.DateTimePicker_Bis = New System.Windows.Forms.DateTimePicker()
@@ -60,7 +60,7 @@ Partial Class Agenda
         Me.ContextMenuTermin_Kat.SuspendLayout()
         Me.GroupBox_Terminliste.SuspendLayout()
         Me.ToolStrip_Terminliste.SuspendLayout()
-        CType(Me.DataGridView_Reitstunde, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DataGridView_Terminliste, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -185,7 +185,7 @@ Partial Class Agenda
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.GroupBox_Terminliste.Controls.Add(Me.ToolStrip_Terminliste)
-        Me.GroupBox_Terminliste.Controls.Add(Me.DataGridView_Reitstunde)
+        Me.GroupBox_Terminliste.Controls.Add(Me.DataGridView_Terminliste)
         Me.GroupBox_Terminliste.Location = New System.Drawing.Point(12, 34)
         Me.GroupBox_Terminliste.Name = "GroupBox_Terminliste"
         Me.GroupBox_Terminliste.Size = New System.Drawing.Size(801, 568)
@@ -219,18 +219,18 @@ Partial Class Agenda
         Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
         Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 35)
         '
-        'DataGridView_Reitstunde
+        'DataGridView_Terminliste
         '
-        Me.DataGridView_Reitstunde.AllowUserToAddRows = False
-        Me.DataGridView_Reitstunde.AllowUserToDeleteRows = False
-        Me.DataGridView_Reitstunde.AllowUserToResizeColumns = False
-        Me.DataGridView_Reitstunde.AllowUserToResizeRows = False
-        Me.DataGridView_Reitstunde.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
-        Me.DataGridView_Reitstunde.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
-        Me.DataGridView_Reitstunde.BackgroundColor = System.Drawing.SystemColors.ControlLightLight
-        Me.DataGridView_Reitstunde.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.DataGridView_Reitstunde.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.SingleHorizontal
-        Me.DataGridView_Reitstunde.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DataGridView_Terminliste.AllowUserToAddRows = False
+        Me.DataGridView_Terminliste.AllowUserToDeleteRows = False
+        Me.DataGridView_Terminliste.AllowUserToResizeColumns = False
+        Me.DataGridView_Terminliste.AllowUserToResizeRows = False
+        Me.DataGridView_Terminliste.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        Me.DataGridView_Terminliste.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
+        Me.DataGridView_Terminliste.BackgroundColor = System.Drawing.SystemColors.ControlLightLight
+        Me.DataGridView_Terminliste.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.DataGridView_Terminliste.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.SingleHorizontal
+        Me.DataGridView_Terminliste.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopLeft
         DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Window
         DataGridViewCellStyle1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -238,21 +238,21 @@ Partial Class Agenda
         DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DataGridView_Reitstunde.DefaultCellStyle = DataGridViewCellStyle1
-        Me.DataGridView_Reitstunde.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.DataGridView_Reitstunde.GridColor = System.Drawing.SystemColors.ControlDarkDark
-        Me.DataGridView_Reitstunde.Location = New System.Drawing.Point(3, 16)
-        Me.DataGridView_Reitstunde.MultiSelect = False
-        Me.DataGridView_Reitstunde.Name = "DataGridView_Reitstunde"
-        Me.DataGridView_Reitstunde.ReadOnly = True
-        Me.DataGridView_Reitstunde.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.Single
-        Me.DataGridView_Reitstunde.RowHeadersVisible = False
-        Me.DataGridView_Reitstunde.RowHeadersWidth = 5
-        Me.DataGridView_Reitstunde.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
-        Me.DataGridView_Reitstunde.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.DataGridView_Reitstunde.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridView_Reitstunde.Size = New System.Drawing.Size(795, 549)
-        Me.DataGridView_Reitstunde.TabIndex = 99
+        Me.DataGridView_Terminliste.DefaultCellStyle = DataGridViewCellStyle1
+        Me.DataGridView_Terminliste.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DataGridView_Terminliste.GridColor = System.Drawing.SystemColors.ControlDarkDark
+        Me.DataGridView_Terminliste.Location = New System.Drawing.Point(3, 16)
+        Me.DataGridView_Terminliste.MultiSelect = False
+        Me.DataGridView_Terminliste.Name = "DataGridView_Terminliste"
+        Me.DataGridView_Terminliste.ReadOnly = True
+        Me.DataGridView_Terminliste.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.Single
+        Me.DataGridView_Terminliste.RowHeadersVisible = False
+        Me.DataGridView_Terminliste.RowHeadersWidth = 5
+        Me.DataGridView_Terminliste.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
+        Me.DataGridView_Terminliste.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DataGridView_Terminliste.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.DataGridView_Terminliste.Size = New System.Drawing.Size(795, 549)
+        Me.DataGridView_Terminliste.TabIndex = 99
         '
         'DateTimePicker_Von
         '
@@ -384,7 +384,7 @@ Partial Class Agenda
         Me.GroupBox_Terminliste.ResumeLayout(False)
         Me.ToolStrip_Terminliste.ResumeLayout(False)
         Me.ToolStrip_Terminliste.PerformLayout()
-        CType(Me.DataGridView_Reitstunde, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DataGridView_Terminliste, System.ComponentModel.ISupportInitialize).EndInit()
         Me.Panel1.ResumeLayout(False)
         Me.Panel1.PerformLayout()
         Me.ResumeLayout(False)
@@ -396,7 +396,7 @@ Partial Class Agenda
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents DataGridView4 As System.Windows.Forms.DataGridView
     Friend WithEvents ToolStripProgressBar1 As System.Windows.Forms.ToolStripProgressBar
-    Friend WithEvents DataGridView_Reitstunde As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridView_Terminliste As System.Windows.Forms.DataGridView
     Friend WithEvents DateiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BearbeitenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents GroupBox_Terminliste As System.Windows.Forms.GroupBox

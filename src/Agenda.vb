@@ -75,7 +75,7 @@ Public Class Agenda
 
         ComboBox_Kurzwahl.SelectedIndex = My.Settings.Datumsbereich_Berittliste
 
-        LadeReitstundenliste()
+        LadeTerminliste()
 
     End Sub
 
@@ -122,15 +122,15 @@ Public Class Agenda
     ''' Rebuilds the grid from the current pickers and Terminart. It is called after every range or
     ''' kind change.
     ''' </summary>
-    Public Function LadeReitstundenliste()
+    Public Function LadeTerminliste()
         ' A new DBinterface is taken on every load, replacing conn, cmd and reader. Only the first
         ' set is used here.
         Call DBconnect()
-        DataGridView_Reitstunde.Rows.Clear()
-        DataGridView_Reitstunde.ColumnCount = 6
+        DataGridView_Terminliste.Rows.Clear()
+        DataGridView_Terminliste.ColumnCount = 6
 
 
-        With DataGridView_Reitstunde
+        With DataGridView_Terminliste
             .ColumnHeadersBorderStyle = DataGridViewHeaderBorderStyle.None
             .RowHeadersVisible = False
 
@@ -187,7 +187,7 @@ Public Class Agenda
             ' the display name. The Terminart column is compared against that number.
             cmd.Parameters.AddWithValue("@Terminart", ComboBox_Terminart.SelectedValue.ToString)
             reader = cmd.ExecuteReader
-            With DataGridView_Reitstunde.Rows
+            With DataGridView_Terminliste.Rows
                 If reader.HasRows Then
 
                     Do While reader.Read = True
@@ -203,9 +203,9 @@ Public Class Agenda
                         ' j counts the rows added since the Clear above, and user rows are off, so
                         ' it equals the new row's index. Rows are shaded alternately.
                         If j Mod 2 = 0 Then
-                            DataGridView_Reitstunde.Rows(j).DefaultCellStyle.BackColor = Color.FromArgb(245, 245, 245)
+                            DataGridView_Terminliste.Rows(j).DefaultCellStyle.BackColor = Color.FromArgb(245, 245, 245)
                         Else
-                            DataGridView_Reitstunde.Rows(j).DefaultCellStyle.BackColor = Color.FromArgb(255, 255, 255)
+                            DataGridView_Terminliste.Rows(j).DefaultCellStyle.BackColor = Color.FromArgb(255, 255, 255)
                         End If
                         j = j + 1
                     Loop
@@ -223,7 +223,7 @@ Public Class Agenda
 
         End Try
         ' No row is left selected after a reload.
-        Me.DataGridView_Reitstunde.ClearSelection()
+        Me.DataGridView_Terminliste.ClearSelection()
     End Function
 
     Private Sub Button_Bestand_Akuallisieren_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Bestand_Akuallisieren.Click
@@ -232,7 +232,7 @@ Public Class Agenda
         If (DateTimePicker_Bis.Value < DateTimePicker_Von.Value) Then
             MessageBox.Show("Das Anfangsdatum muss kleiner als das Enddatum sein.", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Else
-            LadeReitstundenliste()
+            LadeTerminliste()
         End If
 
     End Sub
@@ -244,7 +244,7 @@ Public Class Agenda
                 ' The day step moves both ends by one day and keeps the range length.
                 DateTimePicker_Von.Value = DateTimePicker_Von.Value.AddDays(-1)
                 DateTimePicker_Bis.Value = DateTimePicker_Bis.Value.AddDays(-1)
-                LadeReitstundenliste()
+                LadeTerminliste()
             Case 1
                 ' Week, month and year steps are computed from Von alone, so any edit to Bis is
                 ' replaced.
@@ -267,7 +267,7 @@ Public Class Agenda
                 DateTimePicker_Von.Value = NewWeekStartDate
                 DateTimePicker_Bis.Value = NewWeekEndDate
 
-                LadeReitstundenliste()
+                LadeTerminliste()
             Case 2
                 Dim CurrentDateTime As Date = DateTimePicker_Von.Value
                 Dim iDay As Integer = CurrentDateTime.Day
@@ -284,7 +284,7 @@ Public Class Agenda
                 DateTimePicker_Von.Value = StartDate
                 DateTimePicker_Bis.Value = EndeDate
 
-                LadeReitstundenliste()
+                LadeTerminliste()
             Case 3
                 Dim iDayOfYear As Integer = DateTimePicker_Von.Value.DayOfYear
 
@@ -301,7 +301,7 @@ Public Class Agenda
                 DateTimePicker_Von.Value = YearStartDate.AddYears(-1)
                 DateTimePicker_Bis.Value = EndeDate.AddYears(-1)
 
-                LadeReitstundenliste()
+                LadeTerminliste()
         End Select
     End Sub
 
@@ -311,7 +311,7 @@ Public Class Agenda
             Case 0
                 DateTimePicker_Von.Value = DateTimePicker_Von.Value.AddDays(1)
                 DateTimePicker_Bis.Value = DateTimePicker_Bis.Value.AddDays(1)
-                LadeReitstundenliste()
+                LadeTerminliste()
             Case 1
 
                 Dim currentDate As Date = DateTimePicker_Von.Value
@@ -329,7 +329,7 @@ Public Class Agenda
                 DateTimePicker_Von.Value = NewWeekStartDate
                 DateTimePicker_Bis.Value = NewWeekEndDate
 
-                LadeReitstundenliste()
+                LadeTerminliste()
             Case 2
                 Dim CurrentDateTime As Date = DateTimePicker_Von.Value
                 Dim iDay As Integer = CurrentDateTime.Day
@@ -343,7 +343,7 @@ Public Class Agenda
                 DateTimePicker_Von.Value = StartDate
                 DateTimePicker_Bis.Value = EndeDate
 
-                LadeReitstundenliste()
+                LadeTerminliste()
             Case 3
                 Dim iDayOfYear As Integer = DateTimePicker_Von.Value.DayOfYear
 
@@ -356,7 +356,7 @@ Public Class Agenda
                 DateTimePicker_Von.Value = YearStartDate.AddYears(1)
                 DateTimePicker_Bis.Value = EndeDate.AddYears(1)
 
-                LadeReitstundenliste()
+                LadeTerminliste()
         End Select
     End Sub
 
@@ -373,7 +373,7 @@ Public Class Agenda
             Case 0
                 DateTimePicker_Von.Value = Date.Today
                 DateTimePicker_Bis.Value = Date.Today
-                LadeReitstundenliste()
+                LadeTerminliste()
             Case 1
                 Dim currentDate As Date = Date.Today
                 Dim iDow As Integer = currentDate.DayOfWeek
@@ -386,7 +386,7 @@ Public Class Agenda
                 DateTimePicker_Von.Value = WeekStartDate
                 DateTimePicker_Bis.Value = WeekEndDate
 
-                LadeReitstundenliste()
+                LadeTerminliste()
             Case 2
                 Dim CurrentDateTime As Date = Date.Today
                 Dim iToDay As Integer = CurrentDateTime.Day
@@ -400,7 +400,7 @@ Public Class Agenda
                 DateTimePicker_Von.Value = StartDate
                 DateTimePicker_Bis.Value = EndeDate
 
-                LadeReitstundenliste()
+                LadeTerminliste()
             Case 3
                 Dim iDayOfYear As Integer = Date.Today.DayOfYear
 
@@ -414,12 +414,12 @@ Public Class Agenda
                 DateTimePicker_Von.Value = YearStartDate
                 DateTimePicker_Bis.Value = NextYearStartDate.AddDays(-1)
 
-                LadeReitstundenliste()
+                LadeTerminliste()
         End Select
     End Sub
 
     Private Sub ComboBox_Terminart_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_Terminart.SelectedIndexChanged
-        Call LadeReitstundenliste()
+        Call LadeTerminliste()
     End Sub
 
     Public Function GetView() As System.Windows.Forms.Control Implements IPlugin.GetView

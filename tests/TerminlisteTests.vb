@@ -88,7 +88,7 @@ Public Class TerminlisteTests
     End Function
 
     Private Shared Function Betreffe(ByVal View As Agenda) As String()
-        Return View.DataGridView_Reitstunde.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(3).Value.ToString.Split(CChar(vbCr))(0)).ToArray()
+        Return View.DataGridView_Terminliste.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(3).Value.ToString.Split(CChar(vbCr))(0)).ToArray()
     End Function
 
     Private Shared Sub AssertBereich(ByVal View As Agenda, ByVal Von As Date, ByVal Bis As Date)
@@ -131,12 +131,12 @@ Public Class TerminlisteTests
         SQLiteDatenbank()
         Dim View = Ansicht()
         Assert.Equal({"Termin 1", "Termin 7", "Termin 2"}, Liste(View, New Date(2026, 3, 10), New Date(2026, 3, 12), 2))
-        Dim Zeile = View.DataGridView_Reitstunde.Rows(0)
+        Dim Zeile = View.DataGridView_Terminliste.Rows(0)
         Assert.Equal("10.03.2026", Zeile.Cells(1).Value)
         Assert.Equal("08:00 - 09:00", Zeile.Cells(2).Value)
         Assert.Equal("Termin 1" & vbNewLine & "Anna Huber, Bernd Maier" & vbNewLine & "Blitz", Zeile.Cells(3).Value)
         Assert.Equal(Color.FromArgb(245, 245, 245), Zeile.DefaultCellStyle.BackColor)
-        Assert.Equal(Color.FromArgb(255, 255, 255), View.DataGridView_Reitstunde.Rows(1).DefaultCellStyle.BackColor)
+        Assert.Equal(Color.FromArgb(255, 255, 255), View.DataGridView_Terminliste.Rows(1).DefaultCellStyle.BackColor)
     End Sub
 
     <Fact>
@@ -252,7 +252,7 @@ Public Class TerminlisteTests
         Datenbank("MySQL", "Server=127.0.0.1;Database=terminliste;Uid=terminliste;Pwd=terminliste;SslMode=None", 1)
         Try
             Assert.Equal({"Termin 1", "Termin 7", "Termin 8", "Termin 2"}, Liste(View, New Date(2026, 3, 10), New Date(2026, 3, 12), 2))
-            Assert.Equal("Termin 1" & vbNewLine & "Anna Huber, Bernd Maier" & vbNewLine & "Blitz", View.DataGridView_Reitstunde.Rows(0).Cells(3).Value)
+            Assert.Equal("Termin 1" & vbNewLine & "Anna Huber, Bernd Maier" & vbNewLine & "Blitz", View.DataGridView_Terminliste.Rows(0).Cells(3).Value)
         Finally
             Plugin_Terminliste.My.Settings.Reload()
         End Try
