@@ -391,11 +391,11 @@ Public Class Agenda
                 Dim CurrentDateTime As Date = Date.Today
                 Dim iToDay As Integer = CurrentDateTime.Day
 
-                Dim NextMonthStartDate As Date = CurrentDateTime.AddDays(1 - iToDay).AddMonths(1)
-                Dim EndeDate As Date = NextMonthStartDate.AddDays(-1)
-
                 ' AddDays(1 - Day) gives the first of the current month.
                 Dim StartDate As Date = CurrentDateTime.AddDays(-1 * iToDay + 1)
+
+                Dim NextMonthStartDate As Date = StartDate.AddMonths(1)
+                Dim EndeDate As Date = NextMonthStartDate.AddDays(-1)
 
                 DateTimePicker_Von.Value = StartDate
                 DateTimePicker_Bis.Value = EndeDate
